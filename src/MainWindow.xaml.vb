@@ -1,0 +1,6 @@
+''' <summary>
+''' Holds no code-behind logic.
+''' </summary>
+Public Class MainWindow
+
+End Class

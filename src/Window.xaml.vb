@@ -6,9 +6,6 @@ Imports System.Windows.Data
 Partial Public Class BindingExpressionsWindow
     Inherits Window
 
-    Friend WithEvents NameBox As TextBlock
-    Friend WithEvents GetBindingButton As Button
-
     Public Sub New()
         InitializeComponent()
     End Sub

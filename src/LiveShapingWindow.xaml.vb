@@ -25,4 +25,13 @@ Partial Public Class LiveShapingWindow
 
     End Sub
 
+    ''' <summary>
+    ''' Turns live sorting on, so the first contact moves below the second as soon as its Age
+    ''' changes, with no Refresh.
+    ''' </summary>
+    Private Sub SortButton_Click(sender As Object, e As RoutedEventArgs)
+        CType(view, ICollectionViewLiveShaping).IsLiveSorting = True
+        cnt(0).Age += 20
+    End Sub
+
 End Class

@@ -35,7 +35,9 @@ Partial Public Class VSWindow
                                     c.Age = 34
                                     c.FirstName = "Nome " & i.ToString()
                                     c.LastName = "Cognome " & i.ToString()
-                                    contacts.Add(c)
+                                    SyncLock contacts
+                                        contacts.Add(c)
+                                    End SyncLock
                                 End Sub)
         ProcBox.ItemsSource = contacts
     End Sub

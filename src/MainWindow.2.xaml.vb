@@ -1,5 +1,4 @@
 Imports System.Windows
-Imports System.Windows.Interop
 
 ''' <summary>
 ''' Interaction logic for RibbonWindow1.xaml
@@ -51,10 +50,6 @@ Partial Public Class BrowserWindow
 
     Public Sub New()
         InitializeComponent()
-
-        _webBrowser.CompositionMode = CompositionMode.Full
-        _webBrowser.IsRedirected = True
-
     End Sub
 
 End Class

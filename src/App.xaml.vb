@@ -4,7 +4,8 @@
 Partial Public Class Application
 
     ''' <summary>
-    ''' Opens the window whose class name is the first command-line argument, MainWindow when there is none.
+    ''' Opens the window whose class name is the first command-line argument, MainWindow when there
+    ''' is none.
     ''' </summary>
     Private Sub Application_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
         Dim name As String = If(e.Args.Length > 0, e.Args(0), "MainWindow")

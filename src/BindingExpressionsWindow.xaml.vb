@@ -25,13 +25,13 @@ Partial Public Class BindingExpressionsWindow
         ' before the click.
         Dim exp As BindingExpression = BindingOperations.GetBindingExpression(NameBox, TextBlock.TextProperty)
         Dim target As DependencyObject = exp.Target
-        Dim property1 As DependencyProperty = exp.TargetProperty
+        Dim targetProperty As DependencyProperty = exp.TargetProperty
         Dim src As Object = exp.ResolvedSource
         Dim srcProp As String = exp.ResolvedSourcePropertyName
 
         MessageBox.Show(target.DependencyObjectType.Name)
-        MessageBox.Show(src.[GetType]().Name)
-        MessageBox.Show(property1.Name)
+        MessageBox.Show(src.GetType().Name)
+        MessageBox.Show(targetProperty.Name)
         MessageBox.Show(srcProp)
     End Sub
 

@@ -1,12 +1,9 @@
 Imports System.Windows
-Imports System.Windows.Controls
 
 ''' <summary>
 ''' Logica di interazione per DBWindow.xaml
 ''' </summary>
 Partial Public Class DBWindow
-
-    Friend WithEvents Button1 As Button
 
     Private Sub Button1_Click(sender As Object, e As RoutedEventArgs)
         ' Throws if no resource has the key DemoContact or if it is not a Contact.

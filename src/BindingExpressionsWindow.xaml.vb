@@ -14,10 +14,9 @@ Partial Public Class BindingExpressionsWindow
     End Sub
 
     Private Sub BindingExpressionsWindow_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
-        Dim c As New Contact With {.Age = 34, .FirstName = "Mario", .LastName = "Bianchi"}
         ' Bindings without their own source resolve against this Contact, so the text binding
         ' has a source only after Loaded.
-        Me.DataContext = c
+        Me.DataContext = New Contact With {.Age = 34, .FirstName = "Mario", .LastName = "Bianchi"}
     End Sub
 
     Private Sub GetBindingButton_Click(sender As Object, e As RoutedEventArgs) Handles GetBindingButton.Click
